@@ -35,6 +35,7 @@ Public Class MainForm
     ''' formats that are currently ticked.
     ''' </summary>
     Public Sub showdata()
+        DataGridView1.DataSource = Nothing
         dtshow.Rows.Clear()
         If dt.Rows.Count <= 0 Then
             Return
