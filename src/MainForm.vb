@@ -162,6 +162,7 @@ Public Class MainForm
         brush = New SolidBrush(DataGridView1.RowHeadersDefaultCellStyle.ForeColor)
         ' Draws a 1-based row number in the row header, offset 20 px right and 4 px down.
         e.Graphics.DrawString((e.RowIndex + 1).ToString(System.Globalization.CultureInfo.CurrentUICulture), DataGridView1.DefaultCellStyle.Font, brush, e.RowBounds.Location.X + 20, e.RowBounds.Location.Y + 4)
+        brush.Dispose()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -311,7 +312,7 @@ Public Class MainForm
     End Sub
 
     Private Sub MainForm_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
-        ' Gives the path column whatever width the format column and a 60 px margin leave free.
-        DataGridView1.Columns(0).Width = Me.Width - DataGridView1.Columns(1).Width - 60
+        ' Gives the path column whatever width the format column and a 60 px margin leave free, but no less than its minimum width.
+        DataGridView1.Columns(0).Width = Math.Max(DataGridView1.Columns(0).MinimumWidth, Me.Width - DataGridView1.Columns(1).Width - 60)
     End Sub
 End Class

@@ -75,6 +75,8 @@ Public Class MainFormTests
             form.Show()
             form.Width = 1500
             Assert.Equal(form.Width - form.DataGridView1.Columns(1).Width - 60, form.DataGridView1.Columns(0).Width)
+            form.Width = 300
+            Assert.Equal(form.DataGridView1.Columns(0).MinimumWidth, form.DataGridView1.Columns(0).Width)
         End Using
     End Sub
 
