@@ -109,7 +109,7 @@ Public Class MainForm
                     GetFileNum(file)
                 Else
                     chkfileformat(file)
-                    System.Math.Min(System.Threading.Interlocked.Increment(fileNum), fileNum - 1)
+                    fileNum += 1
                 End If
             Next
         Catch ex As Exception
